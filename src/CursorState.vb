@@ -1,0 +1,3 @@
+Public Enum CursorState
+    CursorStateHourGlass = 11
+End Enum
