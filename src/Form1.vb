@@ -144,6 +144,9 @@ Public Class Form1
             colorz = Nothing
         End If
 
+        ' Only a move with a mouse button down draws.
+        If e.Button = MouseButtons.None Then Exit Sub
+
         ' oldx = 0 marks "no stroke in progress"; MouseUp resets it. The first move of a stroke
         ' seeds the previous point 2 pixels off, so even a single touch leaves a short visible
         ' stub. A real point at x = 0 is also treated as a stroke start.

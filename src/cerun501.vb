@@ -228,7 +228,7 @@ Module cerun501
     Public Function apath() As Object
         ' This is the directory of the executing assembly, always with a trailing backslash. It
         ' also stores the result in Pfad as a side effect.
-        Dim M6 As Object = IO.Path.GetDirectoryName([System].Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+        Dim M6 As Object = IO.Path.GetDirectoryName([System].Reflection.Assembly.GetExecutingAssembly.Location)
         Dim v As Object
         If Mid(M6, Len(M6)) <> "\" Then
             v = M6 & "\"

@@ -4,6 +4,17 @@
 Public Class BoardTests
 
     <Fact>
+    Public Sub DrawInksOnlyWhileTheButtonIsDown()
+        Dim f = Open()
+        Mouse(f, "OnMouseMove", 20, 40, MouseButtons.None)
+        Mouse(f, "OnMouseMove", 80, 40, MouseButtons.None)
+        Assert.Equal(0, Inked(f, 50, 30, 50))
+        Stroke(f, 20, 40, 80, 40)
+        Assert.Equal(Color.White.ToArgb, Pixel(f, 50, 40).ToArgb)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub WidthButtonsSetThePenAndReleaseEachOther()
         Dim f = Open()
         Assert.True(Tool(f, 2).Pushed)

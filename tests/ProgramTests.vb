@@ -46,4 +46,16 @@ Public Class ProgramTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub InfoWritesAboutIniBesideTheProgram()
+        Dim folder = IO.Path.GetDirectoryName(GetType(Schultafel.Form1).Assembly.Location)
+        Dim about = IO.Path.Combine(folder, "About.ini")
+        IO.File.Delete(about)
+        Dim f = Open()
+        Item(f, "Help", "Info").PerformClick()
+        Dim built = FormatDateTime(IO.File.GetCreationTime(IO.Path.Combine(folder, "schultafel.exe")), DateFormat.ShortDate)
+        Assert.Equal({"Black Board [Full]", "1.3 Time: " & built, ""}, IO.File.ReadAllLines(about))
+        f.Close()
+    End Sub
+
 End Class
