@@ -400,7 +400,7 @@ Public Class Form1
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         ' Graphic einfügen
 
-        Dim d As System.Drawing.Image = CType(Clipboard.GetDataObject.GetData(DataFormats.Bitmap, True), System.Drawing.Bitmap)
+        Dim d As System.Drawing.Image = CType(Clipboard.GetDataObject?.GetData(DataFormats.Bitmap, True), System.Drawing.Bitmap)
         If d Is Nothing Then Exit Sub
 
         PictureBox1.Image = d

@@ -82,6 +82,15 @@ Public Class BoardTests
     End Sub
 
     <Fact>
+    Public Sub PasteWithNoBitmapKeepsTheBoard()
+        Dim f = Open()
+        Dim board = Pad(f).Image
+        Item(f, "Edit", "Paste").PerformClick()
+        Assert.Same(board, Pad(f).Image)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub ResizeTakesThePictureBoxButKeepsTheBitmapUntilNew()
         Dim f = Open()
         Dim before = Pad(f).Image.Size
