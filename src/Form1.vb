@@ -103,11 +103,13 @@ Public Class Form1
         If farbe = 3 Then
             farbx = Color.FromArgb(32, 32, 50)
         End If
-        ' On the white board the pen is switched to black, or strokes would be invisible.
+        ' On the white board the pen is switched to black, or strokes would be invisible; on a
+        ' dark board a black pen goes back to white for the same reason.
         If farbe = 4 Then
             farbx = Color.White
             colorx = Color.Black
         End If
+        If farbe <> 4 And colorx = Color.Black Then colorx = Color.White
 
         Dim hintergrund As New SolidBrush(farbx)
         gg.FillRectangle(hintergrund, 0, 0, PictureBox1.Width, PictureBox1.Height)
@@ -283,11 +285,11 @@ Public Class Form1
         Dim datei As String
 
         ' Below 2005 only a plain bmp dialog is used; otherwise the picture picker offers four
-        ' formats. A cancelled dialog leaves an empty name and nothing is loaded.
+        ' formats. A cancelled dialog loads nothing.
         If VersionOS() < 2005 Then
             OpenFileDialog1.Filter = "bmp|*.bmp"
             OpenFileDialog1.InitialDirectory = "\my documents"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             datei = OpenFileDialog1.FileName
         Else
             Dim d As New Microsoft.WindowsMobile.Forms.SelectPictureDialog()
@@ -332,7 +334,7 @@ Public Class Form1
         End If
 
 
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim datei As String
         datei = SaveFileDialog1.FileName
@@ -368,12 +370,12 @@ Public Class Form1
         If dropfile <> "" Then
             mouse(11)
 
-            ' The format is picked by the extension found anywhere in the path. A path with none
-            ' of the four saves nothing.
-            If InStr(dropfile, ".jpg") Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Jpeg)
-            If InStr(dropfile, ".bmp") Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Bmp)
-            If InStr(dropfile, ".gif") Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Gif)
-            If InStr(dropfile, ".png") Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Png)
+            ' The format is picked by the extension, in any case, found anywhere in the path. A
+            ' path with none of the four saves nothing.
+            If InStr(1, dropfile, ".jpg", CompareMethod.Text) Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Jpeg)
+            If InStr(1, dropfile, ".bmp", CompareMethod.Text) Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Bmp)
+            If InStr(1, dropfile, ".gif", CompareMethod.Text) Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Gif)
+            If InStr(1, dropfile, ".png", CompareMethod.Text) Then PictureBox1.Image.Save(dropfile, System.Drawing.Imaging.ImageFormat.Png)
             mouse(0)
 
         Else

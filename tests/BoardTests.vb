@@ -71,13 +71,16 @@ Public Class BoardTests
     End Sub
 
     <Fact>
-    Public Sub NewWhiteBoardMovesTheCheckAndTurnsThePenBlack()
+    Public Sub NewWhiteBoardMovesTheCheckAndTurnsThePenBlackUntilADarkBoard()
         Dim f = Open()
         Item(f, "New", "White").PerformClick()
         Assert.Equal(Color.White.ToArgb, Pixel(f, 5, 5).ToArgb)
         Assert.True(Item(f, "New", "White").Checked And Not Item(f, "New", "Darkgreen").Checked)
         Stroke(f, 20, 40, 80, 40)
         Assert.Equal(Color.Black.ToArgb, Pixel(f, 50, 40).ToArgb)
+        Item(f, "New", "Black").PerformClick()
+        Stroke(f, 20, 40, 80, 40)
+        Assert.Equal(Color.White.ToArgb, Pixel(f, 50, 40).ToArgb)
         f.Close()
     End Sub
 

@@ -17,7 +17,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub OpenMakesThePictureTheBoardAndSaveWritesBackToIt()
-        Dim picture = IO.Path.Combine(folder, "picture.png")
+        Dim picture = IO.Path.Combine(folder, "picture.PNG")
         Using bm As New Bitmap(120, 90)
             Graphics.FromImage(bm).Clear(Color.Red)
             bm.Save(picture, Imaging.ImageFormat.Png)
@@ -54,12 +54,17 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub SaveAsWritesTheChosenType()
+    Public Sub SaveAsWritesTheChosenTypeAndCancelWritesNothing()
         Dim path = IO.Path.Combine(folder, "board.gif")
         Dim f = Open()
         Answer(path, 2)
         Item(f, "Save as...").PerformClick()
         Assert.Equal("GIF", Magic(path))
+        Dim saved = IO.File.ReadAllBytes(path)
+        Stroke(f, 20, 40, 80, 40)
+        Answer(Nothing)
+        Item(f, "Save as...").PerformClick()
+        Assert.Equal(saved, IO.File.ReadAllBytes(path))
         f.Close()
     End Sub
 
