@@ -116,6 +116,10 @@ Public Class Form1
         penx.DashStyle = Drawing2D.DashStyle.Solid
 
         penx.Width = 3
+        ' Width 3 is button 3's, so the toolbar shows it pushed again.
+        ToolBar1.Buttons.Item(1).Pushed = False
+        ToolBar1.Buttons.Item(2).Pushed = True
+        ToolBar1.Buttons.Item(3).Pushed = False
         ' Clearing dropfile makes the next Save ask for a file name.
         dropfile = ""
 
@@ -302,6 +306,7 @@ Public Class Form1
         If datei <> "" Then
             Me.Refresh()
             Dim bm = New Bitmap(datei)
+            If bm Is Nothing Then Exit Sub
             PictureBox1.Image = bm
             ' The loaded picture becomes the drawing surface, and its path is kept so Save writes
             ' back to it.
