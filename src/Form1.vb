@@ -299,7 +299,7 @@ Public Class Form1
             Dim d As New Microsoft.WindowsMobile.Forms.SelectPictureDialog()
             d.Filter = "jpg|*.jpg|bmp|*.bmp|gif|*.gif|png|*.png"
             d.ShowDialog()
-            datei = d.FileName.ToString()
+            datei = d.FileName
         End If
 
 
@@ -345,7 +345,7 @@ Public Class Form1
         datei = SaveFileDialog1.FileName
 
         If datei <> "" Then
-            mouse(11)
+            mouse(CursorState.CursorStateHourGlass)
 
             dropfile = datei
 
@@ -373,7 +373,7 @@ Public Class Form1
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
 
         If dropfile <> "" Then
-            mouse(11)
+            mouse(CursorState.CursorStateHourGlass)
 
             ' The format is picked by the extension, in any case, found anywhere in the path. A
             ' path with none of the four saves nothing.
