@@ -81,8 +81,7 @@ Module cerun501
         ' Hex gives uppercase digits with no padding, so lenX pads single digits. For example,
         ' (255, 0, 10) becomes "#FF000A". Inputs are expected to be 0 to 255, because larger
         ' values add a third digit.
-        Dim idxfarbe As String = "#" & lenX(H.ToString) & lenX(G.ToString) & lenX(B.ToString)
-        Return idxfarbe
+        Return "#" & lenX(H) & lenX(G) & lenX(B)
     End Function
     Public Function lenX(ByVal x As String) As String
         If Len(x) = 1 Then
@@ -105,7 +104,7 @@ Module cerun501
     End Sub
     Public Sub lesencolor()
         On Error Resume Next
-        Pfad = apath() : Pfad = apath()
+        Pfad = apath()
         Dim Da2 As Object = Pfad & "color.ini"
         Dim re2 As IO.StreamReader = IO.File.OpenText(Da2)
         Dim s1, s2, s3, s4, s5, s6 As Object
@@ -124,11 +123,9 @@ Module cerun501
     End Sub
     Public Function ConvertSQLDate(ByVal ueStr As Object) As Object
         ' Parts are not zero-padded, so month 3 and day 5 appear as "/3/5".
-        Dim datum As Object _
-        = DatePart("yyyy", ueStr) & "/" _
+        Return DatePart("yyyy", ueStr) & "/" _
         & DatePart("m", ueStr) & "/" _
         & DatePart("d", ueStr)
-        Return datum
     End Function
     Public Sub msgShare()
         If Share = False Then Exit Sub
@@ -259,9 +256,7 @@ Module cerun501
     Public Sub Programminfo()
         On Error Resume Next
         Dim M6 As Object = apath()
-        Dim Dat6 As Object = ""
         Dim s60y, s61y As Object
-        s60y = app
         s61y = ver & " Time: " & FormatDateTime(System.IO.File.GetCreationTime(M6 & exe), DateFormat.ShortDate)
         If Share = True Then
             s60y = app & " [Demo]"
@@ -274,7 +269,7 @@ Module cerun501
         Dim fn6y As IO.StreamWriter = System.IO.File.CreateText(Dab)
         fn6y.WriteLine(s60y)
         fn6y.WriteLine(s61y)
-        fn6y.WriteLine(Dat6)
+        fn6y.WriteLine("")
         fn6y.Flush()
         fn6y.Close()
         Shellx(M6 & "about.exe", "")
@@ -319,8 +314,6 @@ Module cerun501
     Public Function VersionOS() As Integer
         Dim ver As Object = System.Environment.OSVersion.Version.Major
         Dim ver2 As Object = System.Environment.OSVersion.Version.Minor
-        Dim ver4 As Object = System.Environment.OSVersion.Version.Revision
-        Dim ver3 As Object = System.Environment.OSVersion.Version.Build
         Dim Version2 As Integer = 0
         If ver = 3 And ver2 = 0 Then Version2 = 2002
         ' Each later test overrides the earlier ones, so 5.2 gives 2006, 5.1 gives 2005, 4.21
